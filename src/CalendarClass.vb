@@ -472,7 +472,7 @@ Public Class CalendarClass
         mvarDate = DateAdd("d", TmpDay, #1/30/1900#)
         mvarSolarYear = Year(mvarDate)
         mvarSolarMonth = Month(mvarDate)
-        mvarSolarDay = Day(mvarDate)
+        mvarSolarDay = DateAndTime.Day(mvarDate)
 
     End Sub
 
@@ -565,11 +565,11 @@ Public Class CalendarClass
                 ' This getter reuses SolarInitDate on the next day, which overwrites every field.
                 ' The call below restores them from the saved date, so both calls must stay
                 ' together.
-                SolarInitDate(Year(tmpNextDay), Month(tmpNextDay), Day(tmpNextDay))
+                SolarInitDate(Year(tmpNextDay), Month(tmpNextDay), DateAndTime.Day(tmpNextDay))
                 If tmpLYear = mvarLunarYear - 1 Then
                     tmpString = "除夕"
                 End If
-                SolarInitDate(Year(tmpDate), Month(tmpDate), Day(tmpDate))
+                SolarInitDate(Year(tmpDate), Month(tmpDate), DateAndTime.Day(tmpDate))
 
             Else
 
@@ -684,7 +684,7 @@ Public Class CalendarClass
     Public Function IsToday(ByVal y As Integer, ByVal m As Integer, ByVal d As Integer) As Boolean
         If Year(Today) = y And _
            Month(Today) = m And _
-           Day(Today) = d Then
+           DateAndTime.Day(Today) = d Then
 
             IsToday = True
 
