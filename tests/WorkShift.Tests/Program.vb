@@ -1,0 +1,52 @@
+' 启动主窗体和对话框的测试辅助：数据文件放到 PublicModule 读取的位置，对话框由计时器应答
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Friend Module Program
+
+    '按程序自己的方式启动：新的数据文件、My.Forms 的默认主窗体
+    Friend Function StartMainForm() As MainForm
+        Dim strOutput As String = AppDomain.CurrentDomain.BaseDirectory
+        For Each strFile As String In {"Config.ini", "SaveRule.mdb"}
+            IO.File.Copy(IO.Path.Combine(strOutput, strFile), IO.Path.Combine(Application.StartupPath, strFile), True)
+        Next
+        IO.Directory.SetCurrentDirectory(Application.StartupPath)
+        Global.WorkShift.My.MyProject.Forms.MainForm = Nothing
+        bFirstStartFlag = True
+        Global.WorkShift.My.MyProject.Forms.MainForm.Show()
+        Return Global.WorkShift.My.MyProject.Forms.MainForm
+    End Function
+
+    '规则：第 d 天，班组起点 nBegin，周期 nCount
+    Friend Function Shift(ByVal strDays() As String, ByVal dSet As Date, ByVal nBegin As Integer, ByVal dDate As Date) As String
+        Dim k As Integer = CInt(DateDiff(DateInterval.Day, dSet, dDate) Mod strDays.Length)
+        Return strDays((k + nBegin + strDays.Length) Mod strDays.Length)
+    End Function
+
+    '第一规则（SaveRule.sql）
+    Friend ReadOnly FirstRuleDays() As String = {"白班", "白班", "中班", "中班", "夜班", "夜班", "休息", "休息"}
+    Friend ReadOnly FirstRuleCrews() As String = {"甲班", "乙班", "丙班", "丁班"}
+    Friend ReadOnly FirstRuleSetDate As Date = #1/1/2026#
+
+    ''' <summary>
+    ''' Runs action while a timer answers every message box that opens with the given result;
+    ''' returns the captions of the boxes answered.
+    ''' </summary>
+    Friend Function AnswerBoxes(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+        Dim captions As New List(Of String)
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                        If f.GetType().Name = "MessageBoxForm" Then
+                            captions.Add(f.Text)
+                            f.DialogResult = answer
+                        End If
+                    Next
+                End Sub
+            timer.Start()
+            action()
+        End Using
+        Return captions
+    End Function
+
+End Module
