@@ -376,9 +376,10 @@ Public Class CalendarClass
 
         Do
             ' A leap month follows the regular month of the same number. With Leap = 4, the first
-            ' time i reaches 5 it steps back to 4 and subtracts the leap month's length. The
-            ' increment below then brings i to 5 with mvarIsLeap already True, so the leap month
-            ' is counted once.
+            ' time i reaches 5 it steps back to 4, sets mvarIsLeap and subtracts the leap month's
+            ' length. The increment below then brings i to 5 with mvarIsLeap True, so the leap
+            ' month is counted once, and month 5 clears the flag: it is True only inside the leap
+            ' month.
             If (Leap > 0) And ((i) = (Leap + 1)) And (mvarIsLeap = False) Then
 
                 mvarIsLeap = True
@@ -386,6 +387,7 @@ Public Class CalendarClass
                 tmp = LeapDays(mvarLunarYear)
 
             Else
+                mvarIsLeap = False
                 tmp = LMonthDays(mvarLunarYear, i)
             End If
 
