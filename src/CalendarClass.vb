@@ -711,7 +711,7 @@ Public Class CalendarClass
                 CNEra = CNEra & CNNumber(CStr(y - 1874)) & "年"
             End If
 
-        ElseIf (y <= 1910) Then   ' 清 - 宣统
+        ElseIf (y <= 1911) Then   ' 清 - 宣统
             CNEra = "清朝宣统"
             If (y = 1909) Then
                 CNEra = CNEra & "元年"
@@ -841,11 +841,12 @@ Public Class CalendarClass
 
             Dim Lst As String
             Lst = Left(Trim(Df), 1)
-            ' A 零 is added only when the text built so far does not already start with 零, 万 or 亿,
-            ' so runs of zeros collapse to one. Example: "105" becomes 五, then 零五, then 一百零五.
+            ' A 零 is added only when the text built so far is not empty and does not already start
+            ' with 零, 万 or 亿, so runs of zeros collapse to one and trailing zeros add none. Example:
+            ' "105" becomes 五, then 零五, then 一百零五; "100" becomes 一百.
             If (Ds = "零") Then
                 Select Case Lst
-                    Case "零"
+                    Case "零", ""
                         Df = Df
                     Case "万"
                         Df = Df
