@@ -161,14 +161,11 @@ Public Class Recordset
         mBuffer = Nothing
     End Sub
 
-    ' The deleted row leaves the recordset; MoveNext then reaches the row that followed it.
     Public Sub Delete()
         Using cmd As New SqliteCommand("Delete From " & mTable & " Where rowid = @rowid", mConnection)
             cmd.Parameters.AddWithValue("@rowid", mRows(mPosition)(0))
             cmd.ExecuteNonQuery()
         End Using
-        mRows.RemoveAt(mPosition)
-        mPosition -= 1
     End Sub
 
     Public Sub Close()

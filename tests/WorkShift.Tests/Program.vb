@@ -3,18 +3,46 @@
 
 Friend Module Program
 
-    '按程序自己的方式启动：新的数据文件、My.Forms 的默认主窗体
-    Friend Function StartMainForm() As MainForm
-        Dim strOutput As String = AppDomain.CurrentDomain.BaseDirectory
-        For Each strFile As String In {"Config.ini", "SaveRule.mdb"}
-            IO.File.Copy(IO.Path.Combine(strOutput, strFile), IO.Path.Combine(Application.StartupPath, strFile), True)
+    '按程序自己的方式启动：新的数据文件（settings 如 "ViewMode=1" 改写 Config.ini）、My.Forms 的默认主窗体
+    Friend Function StartMainForm(ByVal ParamArray settings() As String) As MainForm
+        CopyData()
+        For Each strSetting As String In settings
+            SetConfig(strSetting)
         Next
-        IO.Directory.SetCurrentDirectory(Application.StartupPath)
         Global.WorkShift.My.MyProject.Forms.MainForm = Nothing
         bFirstStartFlag = True
         Global.WorkShift.My.MyProject.Forms.MainForm.Show()
         Return Global.WorkShift.My.MyProject.Forms.MainForm
     End Function
+
+    '程序从 Application.StartupPath 读数据文件，选项写到工作目录：两处相同
+    Friend Sub CopyData()
+        For Each strFile As String In {"Config.ini", "SaveRule.mdb"}
+            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, strFile), IO.Path.Combine(Application.StartupPath, strFile), True)
+        Next
+        IO.Directory.SetCurrentDirectory(Application.StartupPath)
+    End Sub
+
+    Friend ReadOnly Property ConfigFile As String
+        Get
+            Return IO.Path.Combine(Application.StartupPath, "Config.ini")
+        End Get
+    End Property
+
+    '改写 Config.ini 中同名键的一行
+    Friend Sub SetConfig(ByVal strSetting As String)
+        Dim strKey As String = strSetting.Split("="c)(0)
+        IO.File.WriteAllText(ConfigFile, Text.RegularExpressions.Regex.Replace(IO.File.ReadAllText(ConfigFile), "(?m)^" & strKey & "=.*$", strSetting))
+    End Sub
+
+    '列表视图、高级查询页，按查询键
+    Friend Sub Search(ByVal f As MainForm, ByVal dBegin As Date, ByVal dEnd As Date)
+        f.cboViewMode.SelectedIndex = 1
+        f.tpAdvancedSearch.SelectedIndex = 1
+        f.dtpDateBegin.Value = dBegin
+        f.dtpDateEnd.Value = dEnd
+        f.btnSearch.PerformClick()
+    End Sub
 
     '规则：第 d 天，班组起点 nBegin，周期 nCount
     Friend Function Shift(ByVal strDays() As String, ByVal dSet As Date, ByVal nBegin As Integer, ByVal dDate As Date) As String

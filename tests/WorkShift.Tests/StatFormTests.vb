@@ -1,11 +1,39 @@
 Public Class StatFormTests
 
     <Fact>
+    Public Sub CountsOfEachStepAndCrewMatchTheList()
+        Dim f As MainForm = StartMainForm()
+        Search(f, #1/1/2026#, #3/31/2026#)
+        Dim stat As StatForm = Global.WorkShift.My.MyProject.Forms.StatForm
+        stat.Show()
+
+        Dim listRows = f.dgvAdvancedResult.Rows.Cast(Of DataGridViewRow)
+        Dim statRows = stat.dgvStatResult.Rows.Cast(Of DataGridViewRow)
+        Assert.Equal(FirstRuleDays.Length, stat.dgvStatResult.RowCount)
+        For c As Integer = 0 To FirstRuleCrews.Length - 1
+            For Each strShift As String In FirstRuleDays.Distinct()
+                Assert.Equal(listRows.Count(Function(r) r.Cells(4 + c).Value = strShift),
+                             statRows.Where(Function(r) r.Cells(1).Value = strShift).Sum(Function(r) CInt(r.Cells(2 + c).Value)))
+            Next
+        Next
+        Assert.Contains("合计：90 天", stat.lblDate.Text)
+        stat.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyResultGivesTheError()
+        Dim f As MainForm = StartMainForm()
+        Search(f, #2/20/2026#, #2/14/2026#)
+        Assert.Equal(0, f.dgvAdvancedResult.RowCount)
+        Dim stat As StatForm = Global.WorkShift.My.MyProject.Forms.StatForm
+        Assert.Single(AnswerBoxes(Sub() stat.Show()))
+        Assert.False(stat.Visible)
+    End Sub
+
+    <Fact>
     Public Sub ExportWritesTheHeaderAndEveryRowOfTheStatistics()
         Dim f As MainForm = StartMainForm()
-        f.dtpDateBegin.Value = #2/14/2026#
-        f.dtpDateEnd.Value = #2/20/2026#
-        f.RefreshAdvancedResult(f.dtpDateBegin.Value, f.dtpDateEnd.Value)
+        Search(f, #2/14/2026#, #2/20/2026#)
         Dim stat As StatForm = Global.WorkShift.My.MyProject.Forms.StatForm
         stat.Show()
 

@@ -1,0 +1,34 @@
+Public Class PublicModuleTests
+
+    <Fact>
+    Public Sub ConfigValuesAreReadFromTheFile()
+        CopyData()
+        SetConfig("Rule=5")
+        SetConfig("Holiday=0")
+        SetConfig("BackColor=-16777216")
+        '只读第一个字符，超过上限为 0
+        Assert.Equal(CByte(0), ReadByteValue("Rule", 4))
+        Assert.Equal(CByte(5), ReadByteValue("Rule", 5))
+        Assert.False(ReadBooleanValue("Holiday"))
+        Assert.True(ReadBooleanValue("Week"))
+        Assert.Equal(Color.Black.ToArgb, ReadColorValue("BackColor").ToArgb)
+        Assert.Equal(Color.White.ToArgb, ReadColorValue("ForeColor").ToArgb)
+    End Sub
+
+    <Fact>
+    Public Sub Md5StringGivesHexOrAsciiText()
+        Assert.Equal("90-01-50-98-3C-D2-4F-B0-D6-96-3F-7D-28-E1-7F-72", Md5String("abc", 0))
+        Assert.Equal("?" & ChrW(1) & "P?<?O????}(?" & ChrW(&H7F) & "r", Md5String("abc", 1))
+        Assert.Equal("", Md5String("abc", 2))
+    End Sub
+
+    <Fact>
+    Public Sub AMissingDatabaseIsReported()
+        CopyData()
+        IO.File.Delete(IO.Path.Combine(Application.StartupPath, "SaveRule.mdb"))
+        Dim bConnected As Boolean = True
+        Assert.Single(AnswerBoxes(Sub() bConnected = ConnectDatabase()))
+        Assert.False(bConnected)
+    End Sub
+
+End Class
