@@ -268,6 +268,8 @@ Public Class MainForm
 
     Private Sub MnuEditRule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditRule.Click
         EditForm.ShowDialog()
+        'Mono 在模式对话框打开时禁用主窗体，EditForm 里 btnResetNow.PerformClick 不起作用，关闭后刷新班组列表
+        RefreshClassList(dCurrentDate)
     End Sub
 
     Private Sub MnuStat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStat.Click

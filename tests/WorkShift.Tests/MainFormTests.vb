@@ -162,31 +162,30 @@ Public Class MainFormTests
     <Fact>
     Public Sub EditRuleSavesAndTheMainWindowFollows()
         Dim f As MainForm = StartMainForm()
-        Dim ed As EditForm = Global.WorkShift.My.MyProject.Forms.EditForm
-        ed.Show()
-        Assert.Equal(" 第一规则", ed.txtRulesName.Text)
-        Assert.Equal("四班三倒，八天一轮", ed.txtRulesInfo.Text)
-        Assert.Equal(FirstRuleDays.Length - 1, ed.cboRoundCount.SelectedIndex)
-        Assert.Equal(FirstRuleCrews.Length, ed.dgvClass.RowCount)
-        Assert.Equal("2", ed.dgvClass.Rows(1).Cells(2).Value)
-
-        '四天一轮，乙班起点 1，其余归 0
-        ed.cboRoundCount.SelectedIndex = 3
-        ed.dgvClass.Rows(1).Cells(2).Value = "1"
-        ed.txtRulesInfo.Text = "四天一轮"
-        ed.btnSaveConfig.PerformClick()
-        ed.Close()
+        OnModal(Sub() f.mnuEditRule.PerformClick(),
+                Sub(ed As EditForm)
+                    Assert.Equal(" 第一规则", ed.txtRulesName.Text)
+                    Assert.Equal("四班三倒，八天一轮", ed.txtRulesInfo.Text)
+                    Assert.Equal(FirstRuleDays.Length - 1, ed.cboRoundCount.SelectedIndex)
+                    Assert.Equal(FirstRuleCrews.Length, ed.dgvClass.RowCount)
+                    Assert.Equal("2", ed.dgvClass.Rows(1).Cells(2).Value)
+                    '四天一轮，乙班起点 1，其余归 0
+                    ed.cboRoundCount.SelectedIndex = 3
+                    ed.dgvClass.Rows(1).Cells(2).Value = "1"
+                    ed.txtRulesInfo.Text = "四天一轮"
+                    ed.btnOK.PerformClick()
+                End Sub)
 
         Dim days() As String = FirstRuleDays.Take(4).ToArray()
         For i As Integer = 0 To FirstRuleCrews.Length - 1
             Assert.Equal(Shift(days, FirstRuleSetDate, If(i = 1, 1, 0), Now.Date), f.dgvClassList.Rows(i).Cells(1).Value)
         Next
-        ed = Global.WorkShift.My.MyProject.Forms.EditForm
-        ed.Show()
-        Assert.Equal("四天一轮", ed.txtRulesInfo.Text)
-        Assert.Equal(3, ed.cboRoundCount.SelectedIndex)
-        Assert.Equal("1", ed.dgvClass.Rows(1).Cells(2).Value)
-        ed.Close()
+        Dim edit As EditForm = Global.WorkShift.My.MyProject.Forms.EditForm
+        edit.Show()
+        Assert.Equal("四天一轮", edit.txtRulesInfo.Text)
+        Assert.Equal(3, edit.cboRoundCount.SelectedIndex)
+        Assert.Equal("1", edit.dgvClass.Rows(1).Cells(2).Value)
+        edit.Close()
     End Sub
 
 End Class

@@ -55,25 +55,31 @@ Friend Module Program
     Friend ReadOnly FirstRuleCrews() As String = {"甲班", "乙班", "丙班", "丁班"}
     Friend ReadOnly FirstRuleSetDate As Date = #1/1/2026#
 
-    ''' <summary>
-    ''' Runs action while a timer answers every message box that opens with the given result;
-    ''' returns the captions of the boxes answered.
-    ''' </summary>
-    Friend Function AnswerBoxes(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
-        Dim captions As New List(Of String)
+    '运行 action，其间计时器在每个打开的模式窗体上运行 work
+    Friend Sub OnModal(ByVal action As Action, ByVal work As Action(Of Form))
         Using timer As New Timer With {.Interval = 100}
             AddHandler timer.Tick,
                 Sub()
                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                        If f.GetType().Name = "MessageBoxForm" Then
-                            captions.Add(f.Text)
-                            f.DialogResult = answer
+                        If f.Modal And f.Visible Then
+                            timer.Stop()
+                            work(f)
+                            timer.Start()
                         End If
                     Next
                 End Sub
             timer.Start()
             action()
         End Using
+    End Sub
+
+    '以 answer 应答 action 打开的消息框，返回它们的标题
+    Friend Function AnswerBoxes(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+        Dim captions As New List(Of String)
+        OnModal(action, Sub(box)
+                            captions.Add(box.Text)
+                            box.DialogResult = answer
+                        End Sub)
         Return captions
     End Function
 
