@@ -2,6 +2,7 @@
 ' calls. It stores through SQLite (Mono.Data.Sqlite): the .mdb file is a SQLite file, and the
 ' connect string is ignored. A recordset keeps its rows with their rowids; Update runs an INSERT
 ' (after AddNew) or an UPDATE (after Edit), Delete a DELETE, all with parameters.
+Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
 Public Class DBEngine
@@ -76,8 +77,8 @@ Public Class Recordset
 
     Friend Sub New(ByVal connection As SqliteConnection, ByVal strSql As String)
         mConnection = connection
-        mTable = Text.RegularExpressions.Regex.Match(strSql, "\bFrom\s+(\w+)", Text.RegularExpressions.RegexOptions.IgnoreCase).Groups(1).Value
-        Dim strRowidSql As String = Text.RegularExpressions.Regex.Replace(strSql, "^\s*Select\s+", "Select rowid, ", Text.RegularExpressions.RegexOptions.IgnoreCase)
+        mTable = Regex.Match(strSql, "\bFrom\s+(\w+)", RegexOptions.IgnoreCase).Groups(1).Value
+        Dim strRowidSql As String = Regex.Replace(strSql, "^\s*Select\s+", "Select rowid, ", RegexOptions.IgnoreCase)
         Using cmd As New SqliteCommand(strRowidSql, mConnection)
             Using reader As SqliteDataReader = cmd.ExecuteReader()
                 For i As Integer = 1 To reader.FieldCount - 1
