@@ -67,6 +67,7 @@ Partial Class EditForm
         '
         'dtpRulesDate
         '
+        Me.dtpRulesDate.CalendarFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.dtpRulesDate.CustomFormat = "yyyy年MM月dd日"
         Me.dtpRulesDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpRulesDate.Location = New System.Drawing.Point(491, 231)

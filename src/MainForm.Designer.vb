@@ -457,6 +457,7 @@ Partial Class MainForm
         '
         'dtpDateBegin
         '
+        Me.dtpDateBegin.CalendarFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.dtpDateBegin.CustomFormat = "yyyy年MM月dd日"
         Me.dtpDateBegin.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpDateBegin.Location = New System.Drawing.Point(89, 6)
@@ -477,6 +478,7 @@ Partial Class MainForm
         '
         'dtpDateEnd
         '
+        Me.dtpDateEnd.CalendarFont = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.dtpDateEnd.CustomFormat = "yyyy年MM月dd日"
         Me.dtpDateEnd.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpDateEnd.Location = New System.Drawing.Point(308, 6)
