@@ -500,10 +500,10 @@ Public Class CalendarClass
                 minutes = 525948.766 * (y - 1900) + mvarLunarTermInfo(i - 1)
                 minuteDate = DateAdd(DateInterval.Minute, minutes, zero)
 
-                ' mvarDate has no time part, so a negative hour difference above -24 means the
-                ' term moment falls later on that same calendar day.
-                If (DateDiff(DateInterval.Hour, minuteDate, mvarDate) > -24) And _
-                   (DateDiff(DateInterval.Hour, minuteDate, mvarDate) < 0) Then
+                ' mvarDate has no time part, so a difference from 0 down to above -86400 seconds
+                ' means the term moment falls on that same calendar day, its first hour included.
+                If (DateDiff(DateInterval.Second, minuteDate, mvarDate) > -86400) And _
+                   (DateDiff(DateInterval.Second, minuteDate, mvarDate) <= 0) Then
                     DateDiff(DateInterval.Hour, minuteDate, mvarDate).ToString()
                     TempString = mvarLunarTerm(i - 1)
                     Exit For
@@ -700,12 +700,12 @@ Public Class CalendarClass
 
         ' From 1949 on, the text counts years since 1949, and the year 2000 has its own wording.
         ' Example: 1900 gives 清朝光绪二十六年.
-        If (y < 1874) Then
+        If (y < 1875) Then
             CNEra = "未知"
 
         ElseIf (y <= 1908) Then    ' 清 - 光绪
             CNEra = "清朝光绪"
-            If (y = 1874) Then
+            If (y = 1875) Then
                 CNEra = CNEra & "元年"
             Else
                 CNEra = CNEra & CNNumber(CStr(y - 1874)) & "年"
