@@ -146,20 +146,20 @@ Module PublicModule
         Dim MD5Service As New System.Security.Cryptography.MD5CryptoServiceProvider
         Dim aByte As Byte()
         Dim hashByte As Byte()
-        aByte = (New System.Text.ASCIIEncoding).GetBytes(strPassword)
+        aByte = System.Text.Encoding.UTF8.GetBytes(strPassword)
         hashByte = MD5Service.ComputeHash(aByte)
         If bCode = 0 Then
             ' Produces hyphen-separated hex, e.g. 16 bytes give 47 characters. Any bCode other
             ' than 0 or 1 returns an empty string.
             Md5String = BitConverter.ToString(hashByte)
         ElseIf bCode = 1 Then
-            Md5String = (New System.Text.ASCIIEncoding()).GetString(hashByte)
+            Md5String = System.Text.Encoding.GetEncoding(28591).GetString(hashByte)
         Else
             Md5String = ""
         End If
     End Function
     Public Sub LoadMenuFavorate()
-        Dim nIndex As Byte = 4
+        Dim nIndex As Integer = 4
         ' The first three Favourites entries are fixed; everything after them is rebuilt from the
         ' Favorite table on every call.
         Do While MainForm.mnuFavorite.DropDownItems.Count > 3
@@ -184,7 +184,7 @@ Module PublicModule
         End If
     End Sub
     Public Sub MnuItem_Click(eventSender As Object, eventArgs As EventArgs)
-        Dim i As Byte
+        Dim i As Integer
         Dim nRule As Byte = 0
         Dim dBegin As Date
         If MainForm.cboViewMode.SelectedIndex = 0 Then
@@ -206,12 +206,12 @@ Module PublicModule
             MainForm.dtpDateEnd.Value = MyDataRS.Fields("End").Value
             MyDataRS.MoveLast()
             CloseDatabase()
+            ' The stored rule number is used directly as the combo index, so it must be a valid
+            ' position in cmbRules.
+            MainForm.cmbRules.SelectedIndex = nRule
+            ' The search runs only after the date range and rule have been set.
+            MainForm.btnSearch.PerformClick()
         End If
-        ' The stored rule number is used directly as the combo index, so it must be a valid
-        ' position in cmbRules.
-        MainForm.cmbRules.SelectedIndex = nRule
-        ' The search runs only after the date range and rule have been set.
-        MainForm.btnSearch.PerformClick()
     End Sub
 
     Structure ClassInfo

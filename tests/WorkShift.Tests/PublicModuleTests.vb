@@ -16,9 +16,11 @@ Public Class PublicModuleTests
     End Sub
 
     <Fact>
-    Public Sub Md5StringGivesHexOrAsciiText()
+    Public Sub Md5StringGivesHexOrOneCharacterPerByte()
         Assert.Equal("90-01-50-98-3C-D2-4F-B0-D6-96-3F-7D-28-E1-7F-72", Md5String("abc", 0))
-        Assert.Equal("?" & ChrW(1) & "P?<?O????}(?" & ChrW(&H7F) & "r", Md5String("abc", 1))
+        '128 以上的字节各有其字符，不同的密码得到不同的文本
+        Assert.Equal(Md5String("abc", 0), String.Join("-", Md5String("abc", 1).Select(Function(c) AscW(c).ToString("X2"))))
+        Assert.NotEqual(Md5String("密码", 1), Md5String("口令", 1))
         Assert.Equal("", Md5String("abc", 2))
     End Sub
 
