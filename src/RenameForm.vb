@@ -7,9 +7,6 @@ Option Strict On
 Public Class RenameForm
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        ' 调用回车事件时，状态为OK
-        Me.DialogResult = Windows.Forms.DialogResult.OK
-
         ' 检查是否输入名称
         If Me.texNewName.Text <> "" Then
             ' 输入文字初始化
@@ -31,6 +28,8 @@ Public Class RenameForm
                 ' The list is refreshed only after the update is written and the database closed.
                 CloseDatabase()
 
+                ' 调用回车事件时，状态为OK
+                Me.DialogResult = Windows.Forms.DialogResult.OK
                 ' 关闭窗体
                 Me.Close()
 

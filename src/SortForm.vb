@@ -33,7 +33,7 @@ Public Class SortForm
 
     Public Sub RefreshList()
 
-        Dim i As Byte = 0
+        Dim i As Integer = 0
 
         If ConnectDatabase() Then
             MyDataRS = MyDataDB.OpenRecordset("Select * From Favorite")
