@@ -33,7 +33,7 @@ Public Class ConfigForm
         Close()
     End Sub
 
-    Private Sub ToolsForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub ConfigForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         LoadIniFile()
 
         ' The indexes must fit the item lists (0–4, 0–1 and 0–2), or -1 for no selection. Any

@@ -70,7 +70,7 @@ Public Class EditForm
         MyDataWS.Close()
     End Sub
 
-    Private Sub ConfigForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub EditForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtRulesName.Text = MainForm.cmbRules.Text
         LoadConfig(MainForm.cmbRules.SelectedIndex)
     End Sub
