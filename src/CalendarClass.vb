@@ -15,14 +15,14 @@ Public Class CalendarClass
     Private mvarLunarDay As Integer
     Private mvarIsLeap As Boolean
     Private mvarDate As Date
-    Private ReadOnly SolarMonthObject
+    Private ReadOnly SolarMonthDays
     ''' <summary>
     ''' Only indexes 0 to 149 are loaded by the constructor, so index 150 stays 0.
     ''' </summary>
     Private ReadOnly LunarInfo(150) As Integer
     Private ReadOnly LunarYearDays(150) As Integer
     Private ReadOnly mvarLunarGan
-    Public Property MvarLunarZhi1 As Object
+    Private ReadOnly mvarLunarZhi
     Private ReadOnly mvarLunarAnimals
     Private ReadOnly mvarLunarTerm
     Private ReadOnly mvarLunarTermInfo
@@ -94,9 +94,9 @@ Public Class CalendarClass
             LunarYearDays(i) = TmpArray(i)
         Next i
 
-        SolarMonthObject = New Object() {31, 28, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
+        SolarMonthDays = New Object() {31, 28, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
         mvarLunarGan = New Object() {"甲", "乙", "丙", "丁", "戊", "己", "庚", "辛", "壬", "癸"}
-        MvarLunarZhi1 = New Object() {"子", "丑", "寅", "卯", "辰", "巳", "午", "未", "申", "酉", "戌", "亥"}
+        mvarLunarZhi = New Object() {"子", "丑", "寅", "卯", "辰", "巳", "午", "未", "申", "酉", "戌", "亥"}
         mvarLunarAnimals = New Object() {"鼠", "牛", "虎", "兔", "龙", "蛇", "马", "羊", "猴", "鸡", "狗", "猪"}
         mvarLunarTerm = New Object() {"小寒", "大寒", "立春", "雨水", "惊蛰", "春分", "清明", "谷雨", "立夏", "小满", "芒种", "夏至", "小暑", "大暑", "立秋", "处暑", "白露", "秋分", "寒露", "霜降", "立冬", "小雪", "大雪", "冬至"}
         ' Minutes from the 小寒 moment to each of the 24 terms within one year, in the same order as
@@ -304,8 +304,6 @@ Public Class CalendarClass
     Private Function LeapMonth(ByVal y As Integer) As Integer
         ' 0 means the year has no leap month.
         LeapMonth = LunarInfo(y - 1900) And &HF
-        If (LeapMonth > 12) Then
-        End If
 
 
     End Function
@@ -317,13 +315,13 @@ Public Class CalendarClass
             If (m = 2) Then
                 SolarDays = 29
             Else
-                SolarDays = SolarMonthObject(m - 1)
+                SolarDays = SolarMonthDays(m - 1)
             End If
         Else
             If (m = 2) Then
                 SolarDays = 28
             Else
-                SolarDays = SolarMonthObject(m - 1)
+                SolarDays = SolarMonthDays(m - 1)
             End If
         End If
     End Function
@@ -504,7 +502,6 @@ Public Class CalendarClass
                 ' means the term moment falls on that same calendar day, its first hour included.
                 If (DateDiff(DateInterval.Second, minuteDate, mvarDate) > -86400) And _
                    (DateDiff(DateInterval.Second, minuteDate, mvarDate) <= 0) Then
-                    DateDiff(DateInterval.Hour, minuteDate, mvarDate).ToString()
                     TempString = mvarLunarTerm(i - 1)
                     Exit For
                 End If
@@ -751,7 +748,7 @@ Public Class CalendarClass
         ' gives a negative remainder and an invalid index.
         IndexNum = (num - 1864) Mod 60
 
-        LunarGanZhi = mvarLunarGan(IndexNum Mod 10) & MvarLunarZhi1(IndexNum Mod 12)
+        LunarGanZhi = mvarLunarGan(IndexNum Mod 10) & mvarLunarZhi(IndexNum Mod 12)
     End Function
 
 
