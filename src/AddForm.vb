@@ -6,18 +6,12 @@ Imports System.Windows.Forms
 ''' Saves the main window's rule and date range as a named favorite.
 ''' </summary>
 Public Class AddForm
-    Private i As Byte
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, _
                                 ByVal e As System.EventArgs) Handles OK_Button.Click
-        Dim i As Byte
-
         If Me.txtFavoriteName.Text <> "" Then
             ' The full-list check counts favorites menu items, not table rows.
             If MainForm.mnuFavorite.DropDownItems.Count <= 22 Then
-                ' 当前收藏数量
-                i = 0
-
                 If ConnectDatabase() Then
                     '添加定位收藏夹中记录
                     MyDataRS = MyDataDB.OpenRecordset("Select * From Favorite")

@@ -80,7 +80,7 @@ Module PublicModule
             ' The number is a packed ARGB value, e.g. -16777216 (9 characters, fits the
             ' 10-character buffer) is opaque black. The fallback "0" gives fully transparent
             ' black.
-            ReadColorValue = Color.FromArgb(CInt(Val(strValue.ToString)))
+            ReadColorValue = Color.FromArgb(CInt(Val(strValue)))
         End If
     End Function
     Public Function ReadByteValue(strName As String, nMaxIndex As Byte) As Byte
@@ -159,12 +159,10 @@ Module PublicModule
         End If
     End Function
     Public Sub LoadMenuFavorate()
-        Dim nIndex As Integer = 4
         ' The first three Favourites entries are fixed; everything after them is rebuilt from the
         ' Favorite table on every call.
         Do While MainForm.mnuFavorite.DropDownItems.Count > 3
             MainForm.mnuFavorite.DropDownItems.RemoveAt(3)
-            nIndex = nIndex + 1
         Loop
         If ConnectDatabase() Then
             MyDataRS = MyDataDB.OpenRecordset("Select * From Favorite")
@@ -186,7 +184,6 @@ Module PublicModule
     Public Sub MnuItem_Click(eventSender As Object, eventArgs As EventArgs)
         Dim i As Integer
         Dim nRule As Byte = 0
-        Dim dBegin As Date
         If MainForm.cboViewMode.SelectedIndex = 0 Then
             MainForm.cboViewMode.SelectedIndex = 1
         End If
@@ -201,8 +198,8 @@ Module PublicModule
             ' first). This relies on the same unordered query returning rows in the order used
             ' when the menu was built.
             MyDataRS.Move(i - 3)
-            nRule = MyDataRS.Fields("Rule").Value.ToString
-            MainForm.dtpDateBegin.Value = MyDataRS.Fields("Begin").Value.ToString
+            nRule = MyDataRS.Fields("Rule").Value
+            MainForm.dtpDateBegin.Value = MyDataRS.Fields("Begin").Value
             MainForm.dtpDateEnd.Value = MyDataRS.Fields("End").Value
             MyDataRS.MoveLast()
             CloseDatabase()

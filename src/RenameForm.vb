@@ -9,9 +9,6 @@ Public Class RenameForm
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' 检查是否输入名称
         If Me.texNewName.Text <> "" Then
-            ' 输入文字初始化
-            Dim i As Byte = 0
-
             ' 更新数据库
             If ConnectDatabase() = True Then
                 ' 选择所有数据

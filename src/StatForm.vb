@@ -17,7 +17,6 @@ Public Class StatForm
         Dim intRowTotal As Int16        '每行合计
         Dim i, j, k As Int16            '循环变量
         Dim intWork As Int16            '当前工班
-        Dim intCol As Int16 = 2
         Dim cClass As New CalendarClass
 
         '统计表结果
@@ -52,14 +51,12 @@ Public Class StatForm
         Do While dtpDate <= MainForm.dtpDateEnd.Value.Date
             lngIOD = DateDiff("d", dSetDate.Date, dtpDate.Date)     '计算天数差
             k = lngIOD Mod bRoundCount
-            intCol = 2
             For i = 0 To bClassCount - 1
                 ' Adding bRoundCount before the final Mod keeps the step in 0 to bRoundCount - 1
                 ' when the date is before dSetDate and k is negative. Example: bRoundCount 4,
                 ' three days before, Begin 1: (-3 + 1 + 4) Mod 4 = 2.
                 intWork = ((k + sClassInfo(i).Begin) + bRoundCount) Mod bRoundCount
                 intStat(i, intWork) += 1
-                intCol += 1
             Next
             intTotal += 1
             dtpDate = DateAdd(DateInterval.Day, 1, dtpDate.Date)
