@@ -17,11 +17,10 @@ Public Class StatForm
         Dim intRowTotal As Int16        '每行合计
         Dim i, j, k As Int16            '循环变量
         Dim intWork As Int16            '当前工班
-        Dim cClass As New CalendarClass
 
         '统计表结果
-        Dim dtpDate As DateTime               '计算日期
-        dtpDate = MainForm.dtpDateBegin.Value.Date
+        Dim dDate As DateTime                 '计算日期
+        dDate = MainForm.dtpDateBegin.Value.Date
 
         '准备表格
         dgvStatResult.Rows.Clear()
@@ -48,8 +47,8 @@ Public Class StatForm
         dgvStatResult.Columns(dgvStatResult.ColumnCount - 1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
         '统计
-        Do While dtpDate <= MainForm.dtpDateEnd.Value.Date
-            lngIOD = DateDiff("d", dSetDate.Date, dtpDate.Date)     '计算天数差
+        Do While dDate <= MainForm.dtpDateEnd.Value.Date
+            lngIOD = DateDiff("d", dSetDate.Date, dDate)     '计算天数差
             k = lngIOD Mod bRoundCount
             For i = 0 To bClassCount - 1
                 ' Adding bRoundCount before the final Mod keeps the step in 0 to bRoundCount - 1
@@ -59,7 +58,7 @@ Public Class StatForm
                 intStat(i, intWork) += 1
             Next
             intTotal += 1
-            dtpDate = DateAdd(DateInterval.Day, 1, dtpDate.Date)
+            dDate = DateAdd(DateInterval.Day, 1, dDate)
         Loop
         '结果填表
         For i = 0 To bRoundCount - 1
